@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="default.aspx.vb" Inherits="admin_encryptionkeys_default" Debug="true" ViewStateEncryptionMode="Always" %>
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="default.aspx.vb" Inherits="admin_encryptionkeys_default" Debug="true" ViewStateEncryptionMode="Always" %>
 
 <!DOCTYPE html>
 
